@@ -16,7 +16,7 @@ if [ "$(as_postgres "SELECT 1 FROM pg_database WHERE datname = 'labresult'")" !=
     PGPASSWORD=labresult psql -h 127.0.0.1 -U labresult -d labresult -v ON_ERROR_STOP=1 -q -f db/schema.sql -f db/sample.sql
 fi
 
-dotnet build src/App.vbproj -nologo -v q
+dotnet build src/App.vbproj -nologo -v q | grep -E "error|Build succeeded"
 
 for name in fastcgi nginx; do
     [ -f run/$name.pid ] && kill "$(cat run/$name.pid)" 2>/dev/null || true
@@ -26,7 +26,7 @@ nohup fastcgi-mono-server4 /applications=/:"$root/src" /socket=tcp:127.0.0.1:900
 echo $! > run/fastcgi.pid
 nginx -p "$root/run" -c "$root/conf/nginx.conf"
 for _ in $(seq 60); do
-    curl -s -o /dev/null http://127.0.0.1:8080/SignIn.aspx && break
+    curl -sf -o /dev/null http://127.0.0.1:8080/SignIn.aspx && break
     sleep 1
 done
 echo "Open http://127.0.0.1:8080/LabResult/CultureAndSensitivityResultEntry.aspx?BmcSlno=1001&bmcCnt=1&PdCode=CSU (sign in as U1)"
