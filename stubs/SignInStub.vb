@@ -25,10 +25,14 @@ Public Class SignInStub
                 For Each key As String In {"UserCode", "UserName", "HoCode", "LbCode"}
                     context.Session(key) = user.Rows(0)(key)
                 Next
-                context.Response.Redirect(If(returnUrl.StartsWith("/"), returnUrl, "~/"), False)
-                Return
+                If returnUrl.StartsWith("/") Then
+                    context.Response.Redirect(returnUrl, False)
+                    Return
+                End If
+                message = "<p>Signed in as " & HttpUtility.HtmlEncode(context.Session("UserName")) & ".</p>"
+            Else
+                message = "<p class=""error"">Unknown user code.</p>"
             End If
-            message = "<p class=""error"">Unknown user code.</p>"
         End If
         context.Response.ContentType = "text/html"
         context.Response.Write("<!DOCTYPE html><html><head><title>Sign in</title></head><body><h1>Sign in</h1>" & message &
