@@ -70,6 +70,11 @@ Public Class Browser
         Return If(fields.ContainsKey(FieldName(name)), fields(FieldName(name)), Nothing)
     End Function
 
+    ''' <summary>The values of the fields of a grid's rows whose names end with $ + the given one.</summary>
+    Public Function Values(name As String) As String()
+        Return FormFields(True).Where(Function(f) f.Key.EndsWith("$" & name)).Select(Function(f) f.Value).ToArray()
+    End Function
+
     ''' <summary>The text of the element with the id, trimmed.</summary>
     Public Function Text(id As String) As String
         Return WebUtility.HtmlDecode(Regex.Match(Html, "id=""" & id & """[^>]*>([^<]*)<").Groups(1).Value).Trim()
