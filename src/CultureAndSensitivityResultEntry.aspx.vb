@@ -247,7 +247,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             If (txtDoneBy.Value.Trim.Length <= 0) Or (HidDoneby.Value.Trim.Length <= 0) Then
                 _genFn.RunScript(Me, "ShowError('Warning','Please enter lab technician ');", True)
                 _genFn.RunScript(Me, "EnableAll();loadTabs();", True)
-                txtSpecimen.Focus()
+                txtDoneBy.Focus()
                 Exit Sub
             End If
             If txtDateCol.Value.Trim.Length <= 0 Then
@@ -302,7 +302,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             If (hidGroth3.Value.Trim.Length <= 0) And (hidGroth4.Value.Trim.Length > 0) Then
                 _genFn.RunScript(Me, "ShowError('Warning','Cannot save growth 4 with out growth 3 ');", True)
                 _genFn.RunScript(Me, "EnableAll();loadTabs();", True)
-                txtGroth4.Focus()
+                txtGroth3.Focus()
                 Exit Sub
             End If
             With objCukture
@@ -494,7 +494,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 DivPtId.InnerText = IIf(Not IsDBNull(dtTestResult.Rows(0)("PT_NO")), dtTestResult.Rows(0)("PT_NO"), "")
 
                 Dim opIP
-                If (Not IsNothing(dtTestResult.Rows(0)("BMC_IPOP"))) AndAlso dtTestResult.Rows(0)("BMC_IPOP").Trim.Length > 0 Then
+                If (Not IsDBNull(dtTestResult.Rows(0)("BMC_IPOP"))) AndAlso dtTestResult.Rows(0)("BMC_IPOP").Trim.Length > 0 Then
                     opIP = dtTestResult.Rows(0)("BMC_IPOP").Trim
                     Select Case opIP
                         Case "I"
@@ -615,7 +615,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 Me.HIDMrcSlno.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRC_SLNO")), dtMrcDetail.Rows(0)("MRC_SLNO"), "")
                 Me.txtLabNo.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRC_LABNO")), dtMrcDetail.Rows(0)("MRC_LABNO"), "")
                 Me.txtSite.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRC_SITE")), dtMrcDetail.Rows(0)("MRC_SITE"), "")
-                Me.txtRecptDate.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRD_RECEIPT")), CDate(dtMrcDetail.Rows(0)("MRD_RECEIPT")).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "")
+                Me.txtRecptDate.Value = If(Not IsDBNull(dtMrcDetail.Rows(0)("MRD_RECEIPT")), CDate(dtMrcDetail.Rows(0)("MRD_RECEIPT")).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), "")
                 Me.txtClDetails.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("CLINICAL_DETL")), dtMrcDetail.Rows(0)("CLINICAL_DETL"), "")
                 Me.txtDiagnosis.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRC_DIAGNOSIS")), dtMrcDetail.Rows(0)("MRC_DIAGNOSIS"), "")
                 Me.txtSpecimen.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("SMC_DESC")), dtMrcDetail.Rows(0)("SMC_DESC"), "")
@@ -623,7 +623,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 Me.txtInvestigation.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MIC_DESC")), dtMrcDetail.Rows(0)("MIC_DESC"), "")
                 Me.hidInvestigation.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MI_CODE")), dtMrcDetail.Rows(0)("MI_CODE"), "")
                 Me.txtSmearOrDeposit.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRC_SMEAR")), dtMrcDetail.Rows(0)("MRC_SMEAR"), "")
-                Me.txtDateCol.Value = IIf(IsDBNull(dtMrcDetail.Rows(0)("MRD_COLLDATE")), "", CDate(dtMrcDetail.Rows(0)("MRD_COLLDATE")).ToString("dd/MM/yyyy hh:mm:ss tt", Globalization.CultureInfo.InvariantCulture))
+                Me.txtDateCol.Value = If(IsDBNull(dtMrcDetail.Rows(0)("MRD_COLLDATE")), "", CDate(dtMrcDetail.Rows(0)("MRD_COLLDATE")).ToString("dd/MM/yyyy hh:mm:ss tt", Globalization.CultureInfo.InvariantCulture))
                 Me.chkCentrlLine.Checked = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("CENTRALLINE")), IIf(dtMrcDetail.Rows(0)("CENTRALLINE").ToString.Trim = "Y", True, False), False)
                 Me.chkNosoInfection.Checked = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("NOSOCOMIAL")), IIf(dtMrcDetail.Rows(0)("NOSOCOMIAL").ToString.Trim = "Y", True, False), False)
                 Me.txtOrgan1.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("Organism1")), dtMrcDetail.Rows(0)("Organism1"), "")

@@ -29,6 +29,19 @@ Public Class OpenPageTests
         Assert.Equal("80 mg", page.Value("hiddoze"))
     End Sub
 
+    <Fact>
+    Public Sub LoadsASavedResultWithoutReceiptAndCollectionDates()
+        Dim bill As String = NewBill()
+        Call New LabResultBLL().SaveCultruSesitvityResult(NewResult(bill))
+        Scalar("UPDATE culture_result SET mrd_receipt = NULL, mrd_colldate = NULL WHERE bmc_slno = @p0", bill)
+
+        Dim page As New Browser()
+        page.Open(bill)
+
+        Assert.Contains("Gentamicin", page.Html)
+        Assert.Equal({"", "", "Escherichia coli", "GR3"}, {"txtRecptDate", "txtDateCol", "txtOrgan1", "hidGroth1"}.Select(AddressOf page.Value))
+    End Sub
+
     <Theory>
     <InlineData("VI", "I", "F", 0, 0, 12, "VIP", "IP", "Female/12D")>
     <InlineData("VV", "O", "T", 5, 0, 0, "VVIP", "OP", "Transgender/5Y")>
