@@ -507,41 +507,41 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                             Exit Select
                     End Select
                 End If
-                Dim strAge As String
-                Dim male As String = ""
+                Dim strGender As String
+                Dim strAge As String = ""
                 Select Case dtTestResult.Rows(0)("PTC_SEX")
                     Case "M"
-                        strAge = "Male"
+                        strGender = "Male"
                         Exit Select
                     Case "F"
-                        strAge = "Female"
+                        strGender = "Female"
                         Exit Select
                     Case "T"
-                        strAge = "Transgender"
+                        strGender = "Transgender"
                         Exit Select
                     Case "O"
-                        strAge = "Other"
+                        strGender = "Other"
                         Exit Select
                     Case Else
-                        strAge = "Other"
+                        strGender = "Other"
                         Exit Select
                 End Select
                 If Not IsDBNull(dtTestResult.Rows(0)("PTN_YEARAGE")) Then
                     If (dtTestResult.Rows(0)("PTN_YEARAGE")) > 0 Then
-                        male = male & dtTestResult.Rows(0)("PTN_YEARAGE").ToString & "Y "
+                        strAge = strAge & dtTestResult.Rows(0)("PTN_YEARAGE").ToString & "Y "
                     End If
                 End If
                 If Not IsDBNull(dtTestResult.Rows(0)("PTN_MONTHAGE")) Then
                     If (dtTestResult.Rows(0)("PTN_MONTHAGE")) > 0 Then
-                        male = male & dtTestResult.Rows(0)("PTN_MONTHAGE").ToString & "M "
+                        strAge = strAge & dtTestResult.Rows(0)("PTN_MONTHAGE").ToString & "M "
                     End If
                 End If
                 If Not IsDBNull(dtTestResult.Rows(0)("PTN_DAYAGE")) Then
                     If (dtTestResult.Rows(0)("PTN_DAYAGE")) > 0 Then
-                        male = male & dtTestResult.Rows(0)("PTN_DAYAGE").ToString & "D"
+                        strAge = strAge & dtTestResult.Rows(0)("PTN_DAYAGE").ToString & "D"
                     End If
                 End If
-                Me.DivPtAge.InnerText = strAge & "/" & male
+                Me.DivPtAge.InnerText = strGender & "/" & strAge
 
                 Me.hidSex.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTC_SEX")), dtTestResult.Rows(0)("PTC_SEX"), "")
                 Me.hidDayAge.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTN_dAYAGE")), dtTestResult.Rows(0)("PTN_dAYAGE"), 0)
