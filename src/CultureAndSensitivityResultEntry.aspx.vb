@@ -63,8 +63,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
         Dim objMenuBLL As New MenuBLL
         Dim Lparameter As LABParameterSettingDTO
         Dim SCRequired As Char
-        Dim sb As System.Text.StringBuilder = New System.Text.StringBuilder()
-        Dim txt As String = ""
         dtMenu = objMenuBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "LR", "S", "")
         Me.ViewState("Rights") = dtMenu
 
@@ -443,7 +441,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
     Protected Sub ReptAntiBioticsEntry_ItemDataBound(sender As Object, e As System.Web.UI.WebControls.RepeaterItemEventArgs) Handles ReptAntiBioticsEntry.ItemDataBound
         Try
             If e.Item.ItemIndex > -1 Then
-                Dim srms1Value As String = DirectCast(e.Item.FindControl("hidSRMS1"), HtmlInputHidden).Value
                 If DirectCast(e.Item.FindControl("hidSRMS1"), HtmlInputHidden).Value.Trim.Length > 0 Then
                     DirectCast(e.Item.FindControl("cmbSRMS1"), HtmlSelect).Value = DirectCast(e.Item.FindControl("hidSRMS1"), HtmlInputHidden).Value.Trim
                 End If
@@ -470,8 +467,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
     Private Sub LoadLabResult()
         Try
             _genFn.CheckSession()
-            Dim dtCultureSensitivityResult As New DataTable
-            Dim dtantiBiotic As New DataTable
             Dim dtMrcDetail As DataTable
             Dim dtTestResult As DataTable
             Dim bmcSlno As String
@@ -785,7 +780,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
 
             Dim bmcSlno As String
             bmcSlno = Request("BmcSlno")
-            Dim tbl As New Table
             Dim dtablemenu As New DataTable
             Dim menuBLL As New MenuBLL
             dtablemenu = menuBLL.GetUserMenuData(HttpContext.Current.Session("HoCode"), HttpContext.Current.Session("UserCode"), HttpContext.Current.Session("UserName"), "LR", "S", "")
