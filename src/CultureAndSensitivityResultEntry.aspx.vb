@@ -218,7 +218,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
     End Sub
 
     Protected Sub btnTempSave_Click(sender As Object, e As EventArgs) Handles btnTempSave.ServerClick
-        Dim objCukture As New CultureSensitivityResult
+        Dim objCulture As New CultureSensitivityResult
         btnSave.Disabled = True
         Dim objMrBll As New LabResultBLL
         _genFn.CheckSession()
@@ -303,7 +303,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 txtGroth3.Focus()
                 Exit Sub
             End If
-            With objCukture
+            With objCulture
                 If chkHideResult.Checked Then
                     .HideResult = "Y"
                 Else
@@ -398,13 +398,13 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
 
             End With
 
-            objCukture = objMrBll.SaveCultruSesitvityResult(objCukture)
-            If objCukture.ReturnStatus = "F" Then
+            objCulture = objMrBll.SaveCultruSesitvityResult(objCulture)
+            If objCulture.ReturnStatus = "F" Then
                 _genFn.RunScript(Me, "ShowError('Error','Error on save ');", True)
-            ElseIf objCukture.ReturnStatus = "C" Then
-                _genFn.RunScript(Me, "ShowError('Warning','Cannot save the result, " & objCukture.Returnremark & " is already verified ');", True)
+            ElseIf objCulture.ReturnStatus = "C" Then
+                _genFn.RunScript(Me, "ShowError('Warning','Cannot save the result, " & objCulture.Returnremark & " is already verified ');", True)
             End If
-            If objCukture.ReturnStatus = "T" Then
+            If objCulture.ReturnStatus = "T" Then
                 _genFn.RunScript(Me, "ShowError('Info','Data saved successfully ');", True)
                 Dim dtPrevresult As New DataTable
                 dtPrevresult = objMrBll.GetResultVerification("", HttpContext.Current.Session("lbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
