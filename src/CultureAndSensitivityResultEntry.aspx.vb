@@ -111,12 +111,12 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                     With RptItemDetails
                         For index = 0 To RptItemDetails.Items.Count - 1
                             drItem = dtItem.NewRow
-                            DirectCast(drItem, DataRow)("AntbioticsName") = DirectCast(.Items(index).FindControl("hidantibioticsnames"), HtmlInputHidden).Value
-                            DirectCast(drItem, DataRow)("AntbioticsCode") = DirectCast(.Items(index).FindControl("hidantibioticscodes"), HtmlInputHidden).Value
-                            DirectCast(drItem, DataRow)("Doze") = DirectCast(.Items(index).FindControl("hiddoze"), HtmlInputHidden).Value
-                            DirectCast(drItem, DataRow)("Duration") = DirectCast(.Items(index).FindControl("hidduration"), HtmlInputHidden).Value
-                            DirectCast(drItem, DataRow)("Saved") = DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value
-                            DirectCast(drItem, DataRow)("Removed") = DirectCast(.Items(index).FindControl("hidRemoved"), HtmlInputHidden).Value
+                            drItem("AntbioticsName") = DirectCast(.Items(index).FindControl("hidantibioticsnames"), HtmlInputHidden).Value
+                            drItem("AntbioticsCode") = DirectCast(.Items(index).FindControl("hidantibioticscodes"), HtmlInputHidden).Value
+                            drItem("Doze") = DirectCast(.Items(index).FindControl("hiddoze"), HtmlInputHidden).Value
+                            drItem("Duration") = DirectCast(.Items(index).FindControl("hidduration"), HtmlInputHidden).Value
+                            drItem("Saved") = DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value
+                            drItem("Removed") = DirectCast(.Items(index).FindControl("hidRemoved"), HtmlInputHidden).Value
                             dtItem.Rows.Add(drItem)
 
                         Next
@@ -172,18 +172,18 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                         For index = 0 To RptItemDetails.Items.Count - 1
                             If e.CommandArgument <> DirectCast(.Items(index).FindControl("hidItemSlno"), HtmlInputHidden).Value Or DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value = 1 Then
                                 drItem = dtItem.NewRow
-                                DirectCast(drItem, DataRow)("AntbioticsName") = DirectCast(.Items(index).FindControl("hidantibioticsnames"), HtmlInputHidden).Value
-                                DirectCast(drItem, DataRow)("AntbioticsCode") = DirectCast(.Items(index).FindControl("hidantibioticscodes"), HtmlInputHidden).Value
-                                DirectCast(drItem, DataRow)("Doze") = DirectCast(.Items(index).FindControl("hiddoze"), HtmlInputHidden).Value
-                                DirectCast(drItem, DataRow)("Duration") = DirectCast(.Items(index).FindControl("hidduration"), HtmlInputHidden).Value
-                                DirectCast(drItem, DataRow)("Saved") = DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value
+                                drItem("AntbioticsName") = DirectCast(.Items(index).FindControl("hidantibioticsnames"), HtmlInputHidden).Value
+                                drItem("AntbioticsCode") = DirectCast(.Items(index).FindControl("hidantibioticscodes"), HtmlInputHidden).Value
+                                drItem("Doze") = DirectCast(.Items(index).FindControl("hiddoze"), HtmlInputHidden).Value
+                                drItem("Duration") = DirectCast(.Items(index).FindControl("hidduration"), HtmlInputHidden).Value
+                                drItem("Saved") = DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value
                                 If e.CommandArgument = DirectCast(.Items(index).FindControl("hidItemSlno"), HtmlInputHidden).Value Then
-                                    DirectCast(drItem, DataRow)("Removed") = 1
+                                    drItem("Removed") = 1
 
                                 Else
-                                    DirectCast(drItem, DataRow)("Removed") = DirectCast(.Items(index).FindControl("hidRemoved"), HtmlInputHidden).Value
+                                    drItem("Removed") = DirectCast(.Items(index).FindControl("hidRemoved"), HtmlInputHidden).Value
                                 End If
-                                DirectCast(drItem, DataRow)("Saved") = DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value
+                                drItem("Saved") = DirectCast(.Items(index).FindControl("hidSaved"), HtmlInputHidden).Value
                                 dtItem.Rows.Add(drItem)
 
                             End If
