@@ -59,14 +59,13 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
 
     End Sub
     Private Sub LoadRights()
-        Dim dtMenu As New DataTable
+        Dim dtMenu As DataTable
         Dim objMenuBLL As New MenuBLL
         Dim Lparameter As LABParameterSettingDTO
         Dim SCRequired As Char
         dtMenu = objMenuBLL.GetUserMenuData(Session("HoCode"), Session("UserCode"), Session("UserName"), "LR", "S", "")
         Me.ViewState("Rights") = dtMenu
 
-        Lparameter = New LABParameterSettingDTO
         Dim objLabGenSettings As New LabResultBLL
         Lparameter = objLabGenSettings.GetLabParameter(Session("HoCode"), Session("LbCode"))
 
@@ -350,7 +349,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 .MultiHospitalCode = Session("HoCode")
                 .UserCode = Session("userCode")
                 .OuCode = Session("LbCode")
-                Dim obAnti As New AntibioticResult
+                Dim obAnti As AntibioticResult
                 Dim objAnts As Antibiotics
                 For index = 0 To ReptAntiBioticsEntry.Items.Count - 1
 
@@ -406,12 +405,11 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             End If
             If objCulture.ReturnStatus = "T" Then
                 _genFn.RunScript(Me, "ShowError('Info','Data saved successfully ');", True)
-                Dim dtPrevresult As New DataTable
+                Dim dtPrevresult As DataTable
                 dtPrevresult = objMrBll.GetResultVerification("", HttpContext.Current.Session("lbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
                 LoadLabResult()
                 If dtPrevresult.Rows.Count > 0 Then
                     Dim noOfPrint As Integer = 0
-                    noOfPrint = 0
                     noOfPrint = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_TO_VIEW_HIDDEN_RESU'").Count
                     If dtPrevresult.Select("tsc_resulthide='Y'").Count > 0 Then
                         If noOfPrint > 0 Then
@@ -479,7 +477,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             pdCode = Request("PdCode")
             HidBmcSlno.Value = bmcSlno
             HidBmcCnt.Value = bmcCnt
-            dtTestResult = New DataTable
             dtTestResult = _labBLL.GetNormalValueResult(bmcSlno, "", lbCode, Session("HoCode"), pdCode, bmcCnt, "", "")
             If dtTestResult.Rows.Count > 0 Then
                 Me.HidPD_CODE.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("TSC_PDCODESUB")), dtTestResult.Rows(0)("TSC_PDCODESUB"), "")
@@ -603,7 +600,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 DivBillDate.InnerText = CDate(dtTestResult.Rows(0)("bmd_date")).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
 
             End If
-            dtMrcDetail = New DataTable
             dtMrcDetail = _labBLL.GetCultureAndSencitivityGenInfoLoad(bmcSlno, bmcCnt, HidPD_CODE.Value.Trim, "N"c)
             If dtMrcDetail.Rows.Count > 0 Then
                 'HIDMrcSlno
@@ -642,7 +638,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 Me.HidDoneby.Value = IIf(Not IsDBNull(dtMrcDetail.Rows(0)("MRC_DONE")), dtMrcDetail.Rows(0)("MRC_DONE"), "")
 
             End If
-            Dim dtItem As New DataTable
+            Dim dtItem As DataTable
 
             dtItem = _labBLL.GetAntibioticsForResult(bmcSlno, bmcCnt, pdCode, "N"c)
             If dtItem.Rows.Count > 0 Then
@@ -650,7 +646,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 RptItemDetails.DataBind()
             End If
 
-            Dim dtAntiBEntry As New DataTable
+            Dim dtAntiBEntry As DataTable
 
             dtAntiBEntry = _labBLL.GetAntiBioticEntry(bmcSlno, bmcCnt, pdCode)
             If dtAntiBEntry.Rows.Count > 0 Then
@@ -666,21 +662,18 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
 
         End Try
         Dim noOfWrite As Integer = 0
-        noOfWrite = 0
         noOfWrite = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_LABTECH_CHANGE'").Count
         If noOfWrite > 0 Then
             Me.txtDoneBy.Disabled = False
         Else
             Me.txtDoneBy.Disabled = True
         End If
-        noOfWrite = 0
         noOfWrite = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='PROVI_RESULTMARK_INENTRY'").Count
         If noOfWrite > 0 Then
             chkProvisionalResult.Enabled = True
         Else
             chkProvisionalResult.Enabled = False
         End If
-        noOfWrite = 0
         noOfWrite = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='DIRCT_APRO_MICROBIO_ENTRY'").Count
         If noOfWrite > 0 Then
             chkApproveResult.Enabled = True
@@ -689,7 +682,6 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
 
         End If
         btnPrint.Disabled = False
-        noOfWrite = 0
         If chkHideResult.Checked = True Then
             noOfWrite = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_TO_VIEW_HIDDEN_RESU'").Count
             If noOfWrite = 0 Then
@@ -706,13 +698,12 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             Dim dtTable As New DataTable
 
             Dim objmRbLL As New LabResultBLL
-            Dim dtmrSOp As New DataTable
+            Dim dtmrSOp As DataTable
 
             dtmrSOp = objmRbLL.GetResultVerification("", HttpContext.Current.Session("lbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') and testresult.TSC_PDCODESUB='" & HidPD_CODE.Value.Trim.Replace("'", "''") & "' and testresult.BMC_CNT='" & Replace(Request("bmcCnt"), "'", "''") & "' ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
             If dtmrSOp.Rows.Count > 0 Then
                 Dim noOfPrint As Integer = 0
 
-                noOfPrint = 0
                 noOfPrint = CType(ViewState("Rights"), DataTable).Select("CMENU_UNIQUEID='ALLOW_TO_VIEW_HIDDEN_RESU'").Count
                 dtTable.Columns.Add("BmcSlno")
                 dtTable.Columns.Add("BmcCnt")
@@ -780,12 +771,11 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
 
             Dim bmcSlno As String
             bmcSlno = Request("BmcSlno")
-            Dim dtablemenu As New DataTable
+            Dim dtablemenu As DataTable
             Dim menuBLL As New MenuBLL
             dtablemenu = menuBLL.GetUserMenuData(HttpContext.Current.Session("HoCode"), HttpContext.Current.Session("UserCode"), HttpContext.Current.Session("UserName"), "LR", "S", "")
             Dim noOfPrint As Integer = 0
 
-            noOfPrint = 0
             noOfPrint = dtablemenu.Select("CMENU_UNIQUEID='ALLOW_TO_VIEW_HIDDEN_RESU'").Count
 
             Dim dtTable As New DataTable
@@ -798,7 +788,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             dtTable.Columns.Add("PGCODE")
             dtTable.Columns.Add("SMC_SLNO")
             Dim objPgSum As New LabResultBLL
-            Dim dtpgSum As New DataTable
+            Dim dtpgSum As DataTable
             Dim drRow As DataRow
             dtpgSum = objPgSum.GetSelectedResultForTempPrint(bmcSlno)
             For Each dr In dtpgSum.Rows
