@@ -36,14 +36,14 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
     End Sub
     Private Sub LoadRepeater()
         Dim objTable As New DataTable
-        Dim objMRbll As New LabResultBLL
+        Dim objMrBll As New LabResultBLL
         objTable.Columns.Add("AntbioticsName")
         objTable.Columns.Add("AntbioticsCode")
         objTable.Columns.Add("Doze")
         objTable.Columns.Add("Duration")
         objTable.Columns.Add("Saved")
         objTable.Columns.Add("Removed")
-        Dim dt As DataTable = objMRbll.GetAntibioticsForResult(HidBmcSlno.Value, HidBmcCnt.Value, HidPD_CODE.Value, "N"c)
+        Dim dt As DataTable = objMrBll.GetAntibioticsForResult(HidBmcSlno.Value, HidBmcCnt.Value, HidPD_CODE.Value, "N"c)
         If Not IsNothing(dt) Then
             If dt.Rows.Count > 0 Then
                 RptItemDetails.DataSource = dt
@@ -347,7 +347,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 .NosoComial = CChar(IIf(chkNosoInfection.Checked, "Y", "N"))
                 .Openion = txtComments.Value.Trim.Replace("'", "''")
                 .MultiHospitalCode = Session("HoCode")
-                .UserCode = Session("userCode")
+                .UserCode = Session("UserCode")
                 .OuCode = Session("LbCode")
                 Dim obAnti As AntibioticResult
                 Dim objAnts As Antibiotics
@@ -406,7 +406,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
             If objCulture.ReturnStatus = "T" Then
                 _genFn.RunScript(Me, "ShowError('Info','Data saved successfully ');", True)
                 Dim dtPrevresult As DataTable
-                dtPrevresult = objMrBll.GetResultVerification("", HttpContext.Current.Session("lbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
+                dtPrevresult = objMrBll.GetResultVerification("", HttpContext.Current.Session("LbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
                 LoadLabResult()
                 If dtPrevresult.Rows.Count > 0 Then
                     Dim noOfPrint As Integer = 0
@@ -536,7 +536,7 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
                 Me.DivPtAge.InnerText = strGender & "/" & strAge
 
                 Me.hidSex.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTC_SEX")), dtTestResult.Rows(0)("PTC_SEX"), "")
-                Me.hidDayAge.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTN_dAYAGE")), dtTestResult.Rows(0)("PTN_dAYAGE"), 0)
+                Me.hidDayAge.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTN_DAYAGE")), dtTestResult.Rows(0)("PTN_DAYAGE"), 0)
                 hidMothAge.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTN_MONTHAGE")), dtTestResult.Rows(0)("PTN_MONTHAGE"), 0)
                 hidYearAge.Value = IIf(Not IsDBNull(dtTestResult.Rows(0)("PTN_YEARAGE")), dtTestResult.Rows(0)("PTN_YEARAGE"), 0)
                 Me.DivHospitalClinic.InnerText = IIf(Not IsDBNull(dtTestResult.Rows(0)("HospitalName")), dtTestResult.Rows(0)("HospitalName").ToString.Trim.Replace("Mes ", "MES "), "")
@@ -697,10 +697,10 @@ Partial Class LabResult_CultureAndSensitivityResultEntry
         Try
             Dim dtTable As New DataTable
 
-            Dim objmRbLL As New LabResultBLL
+            Dim objMrBll As New LabResultBLL
             Dim dtmrSOp As DataTable
 
-            dtmrSOp = objmRbLL.GetResultVerification("", HttpContext.Current.Session("lbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') and testresult.TSC_PDCODESUB='" & HidPD_CODE.Value.Trim.Replace("'", "''") & "' and testresult.BMC_CNT='" & Replace(Request("bmcCnt"), "'", "''") & "' ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
+            dtmrSOp = objMrBll.GetResultVerification("", HttpContext.Current.Session("LbCode"), " and TESTRESULT.PDC_TESTREPTYPE in ('L') and testresult.TSC_PDCODESUB='" & HidPD_CODE.Value.Trim.Replace("'", "''") & "' and testresult.BMC_CNT='" & Replace(Request("bmcCnt"), "'", "''") & "' ", HttpContext.Current.Session("HoCode"), Request("BmcSlno"), "", False, False, False)
             If dtmrSOp.Rows.Count > 0 Then
                 Dim noOfPrint As Integer = 0
 
